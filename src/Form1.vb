@@ -293,7 +293,7 @@ Public Class Form1
         NotifyIcon1.BalloonTipIcon = ToolTipIcon.Info
         NotifyIcon1.BalloonTipTitle = "System Information"
         NotifyIcon1.BalloonTipText = "Processor : " & lblCPU.Text & " Memory : " & lblPhysicalPercent.Text
-        NotifyIcon1.ShowBalloonTip(10)
+        Me.Invoke(New MethodInvoker(Sub() NotifyIcon1.ShowBalloonTip(10)))
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -322,9 +322,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' The form hides only when both height and width differ from these values, and only after
-        ' start-up.
-        If Me.Size.Height <> "303" And Me.Size.Width <> "213" Then
+        ' The form hides only when it is minimized, and only after start-up.
+        If Me.WindowState = FormWindowState.Minimized Then
 
             Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
 
