@@ -79,6 +79,8 @@ Public Class Form1
 
                 Dim X_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", "0")
                 Dim Y_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", "0")
+                ' Mono centers a CenterScreen form after Load, which would undo the saved location.
+                Me.StartPosition = FormStartPosition.Manual
                 Me.Location = New System.Drawing.Point(X_FULLLOC, Y_FULLLOC)
 
 
