@@ -75,7 +75,7 @@ Partial Class Form2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(120, 49)
+        Me.ClientSize = New System.Drawing.Size(140, 49)
         Me.Controls.Add(Me.lblCPU)
         Me.Controls.Add(Me.lblPhysicalPercent)
         Me.Controls.Add(Me.Label9)
