@@ -1,5 +1,3 @@
-Imports System.Xml.Linq
-
 ''' <summary>
 ''' Runs the built program as a child process on the same display, since its exit paths call End,
 ''' with a registry of its own: Mono keeps HKEY_LOCAL_MACHINE in values.xml files under
