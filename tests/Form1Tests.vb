@@ -1,18 +1,6 @@
 Public Class Form1Tests
     Inherits FormTest
 
-    Private Shared ReadOnly Property Full As Form1
-        Get
-            Return My.MyProject.Forms.Form1
-        End Get
-    End Property
-
-    Private Shared ReadOnly Property Mini As Form2
-        Get
-            Return My.MyProject.Forms.Form2
-        End Get
-    End Property
-
     Private Shared Sub ShowFullView()
         Ui(Sub() Full.Show())
         Assert.True(Eventually(Function() Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")))
@@ -21,7 +9,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub MemoryReadoutShowsTotalAvailableUsedAndPercent()
         Dim total As ULong = CDbl(My.MyProject.Computer.Info.TotalPhysicalMemory) / 1024 / 1024
-        Ui(Sub() Full.Show())
+        ShowFullView()
         Assert.True(Eventually(Function()
                                    Dim free As ULong = Val(Full.lblPhysicalAvaliable.Text)
                                    Dim used As ULong = Val(Full.lblPhysicalUsed.Text)

@@ -31,6 +31,18 @@ Public MustInherit Class FormTest
         Return loopHost
     End Function
 
+    Protected Shared ReadOnly Property Full As Form1
+        Get
+            Return My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Protected Shared ReadOnly Property Mini As Form2
+        Get
+            Return My.MyProject.Forms.Form2
+        End Get
+    End Property
+
     Protected Sub New()
         Using key = Registry.LocalMachine.OpenSubKey(OptionsKey)
             If key IsNot Nothing Then saved = key.GetValueNames().ToDictionary(Function(n) n, Function(n) key.GetValue(n))

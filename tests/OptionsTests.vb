@@ -20,7 +20,7 @@ Public Class OptionsTests
            End Sub)
         Assert.Equal({"3", "0"}, {GetOption("Start_Type"), GetOption("top")})
         Assert.True(Ui(Function() Not Options.Visible AndAlso Not Options.TopMost AndAlso
-                           Not My.MyProject.Forms.Form1.TopMost AndAlso Not My.MyProject.Forms.Form2.TopMost))
+                           Not Full.TopMost AndAlso Not Mini.TopMost))
 
         Ui(Sub()
                Options.Show()
@@ -28,7 +28,7 @@ Public Class OptionsTests
                Options.btnOK.PerformClick()
            End Sub)
         Assert.Equal("1", GetOption("top"))
-        Assert.True(Ui(Function() Options.TopMost AndAlso My.MyProject.Forms.Form1.TopMost AndAlso My.MyProject.Forms.Form2.TopMost))
+        Assert.True(Ui(Function() Options.TopMost AndAlso Full.TopMost AndAlso Mini.TopMost))
     End Sub
 
     <Theory>
