@@ -6,20 +6,20 @@ Public Class Form1
     Public start As Integer = 0
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
 
         ' The full view is checked first, so if both forms are visible the value saved is 0. The
         ' values are 0 for full, 1 for mini and 2 for tray only, and Load reads them back when
         ' Start_Type is 1.
         If Me.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "0")
         ElseIf Form2.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "1")
         ElseIf Me.Visible = False And Form2.Visible = False Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "2")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "2")
         End If
 
         ' End skips disposal, so the tray icon is hidden here. Otherwise it could stay in the tray
@@ -44,7 +44,7 @@ Public Class Form1
         bgwSize.RunWorkerAsync()
 
         ' Getting Top Value and Setting According to Users Choice
-        Dim user_option_top As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "top", "0")
+        Dim user_option_top As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "0")
 
         ' A missing value defaults to 0, which means not topmost. Any value other than 0 or 1
         ' leaves TopMost as it is.
@@ -61,7 +61,7 @@ Public Class Form1
 
 
         ' Getting Start Type
-        Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
+        Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
 
         ' Start_Type is 0 for full view, 1 for the last view used, 2 for the mini view and 3 for
         ' tray only. Any other value keeps the default full view.
@@ -70,15 +70,15 @@ Public Class Form1
 
         ElseIf user_option_start_type = 1 Then
             ' Check previous form displayed and display that one
-            Dim user_option_last_form As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", Nothing)
+            Dim user_option_last_form As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", Nothing)
 
             ' A missing Form value converts to 0, so the full view is shown.
             If user_option_last_form = 0 Then
                 Me.Visible = True
                 Me.WindowState = FormWindowState.Normal
 
-                Dim X_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", "0")
-                Dim Y_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", "0")
+                Dim X_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationX", "0")
+                Dim Y_FULLLOC As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationY", "0")
                 ' Mono centers a CenterScreen form after Load, which would undo the saved location.
                 Me.StartPosition = FormStartPosition.Manual
                 Me.Location = New System.Drawing.Point(X_FULLLOC, Y_FULLLOC)
@@ -91,8 +91,8 @@ Public Class Form1
                 Me.WindowState = FormWindowState.Minimized
                 Me.Visible = False
 
-                Dim X_MINILOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationX", "0")
-                Dim Y_MINILOC As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationY", "0")
+                Dim X_MINILOC As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationX", "0")
+                Dim Y_MINILOC As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationY", "0")
                 Form2.Location = New System.Drawing.Point(X_MINILOC, Y_MINILOC)
 
 
@@ -179,17 +179,17 @@ Public Class Form1
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ' Setting this forms position in Registry
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
 
         If Me.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "0")
         ElseIf Form2.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "1")
         ElseIf Me.Visible = False And Form2.Visible = False Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "2")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "2")
         End If
 
         NotifyIcon1.Visible = False
@@ -230,17 +230,17 @@ Public Class Form1
     End Sub
 
     Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
 
         If Me.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "0")
         ElseIf Form2.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "1")
         ElseIf Me.Visible = False And Form2.Visible = False Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "2")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "2")
         End If
 
         NotifyIcon1.Visible = False
@@ -300,17 +300,17 @@ Public Class Form1
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' Setting this forms position in Registry
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationX", Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "FULLLocationY", Location.Y.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationX", Form2.Location.X.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "MINILocationY", Form2.Location.Y.ToString)
 
         If Me.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "0")
         ElseIf Form2.Visible = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "1")
         ElseIf Me.Visible = False And Form2.Visible = False Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Form", "2")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Form", "2")
         End If
 
         NotifyIcon1.Visible = False
@@ -327,7 +327,7 @@ Public Class Form1
         ' The form hides only when it is minimized, and only after start-up.
         If Me.WindowState = FormWindowState.Minimized Then
 
-            Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
+            Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
 
             If start = 0 Then
             Else

@@ -7,21 +7,21 @@ Public Class frmOptions
             Form1.TopMost = True
             Form2.TopMost = True
             Me.TopMost = True
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "top", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "1")
         ElseIf chkOnTop.CheckState = CheckState.Unchecked Then
             Form1.TopMost = False
             Form2.TopMost = False
             Me.TopMost = False
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "top", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "0")
         End If
         If rdoDefault.Checked = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
         ElseIf rdoLast.Checked = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "1")
         ElseIf rdoMini.Checked = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "2")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "2")
         ElseIf rdoOff.Checked = True Then
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "3")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "3")
         End If
         Me.Hide()
     End Sub
@@ -32,13 +32,13 @@ Public Class frmOptions
         ' Values are stored as the strings "0" and "1" and converted implicitly; a missing value
         ' yields the default "0", a missing key yields Nothing, which converts to 0, and a
         ' non-numeric value throws.
-        TopMost = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "top", "0")
+        TopMost = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "0")
         If TopMost = 0 Then
             chkOnTop.CheckState = CheckState.Unchecked
         ElseIf TopMost = 1 Then
             chkOnTop.CheckState = CheckState.Checked
         End If
-        [Type] = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
+        [Type] = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
         ' Codes 0 to 3 must match those written in btnOK_Click; any other number leaves the
         ' designer's choice, rdoDefault, checked.
         If [Type] = 0 Then

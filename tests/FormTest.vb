@@ -12,7 +12,7 @@ Public MustInherit Class FormTest
     Protected Const OptionsKey As String = ProgramKey & "\Options"
     Private Shared ReadOnly Host As Control = StartUiThread()
     Private ReadOnly saved As Dictionary(Of String, Object)
-    Private ReadOnly hadProgramKey As Boolean = Registry.LocalMachine.OpenSubKey(ProgramKey) IsNot Nothing
+    Private ReadOnly hadProgramKey As Boolean = Registry.CurrentUser.OpenSubKey(ProgramKey) IsNot Nothing
 
     Private Shared Function StartUiThread() As Control
         Dim made As New ManualResetEventSlim()
@@ -44,7 +44,7 @@ Public MustInherit Class FormTest
     End Property
 
     Protected Sub New()
-        Using key = Registry.LocalMachine.OpenSubKey(OptionsKey)
+        Using key = Registry.CurrentUser.OpenSubKey(OptionsKey)
             If key IsNot Nothing Then saved = key.GetValueNames().ToDictionary(Function(n) n, Function(n) key.GetValue(n))
         End Using
     End Sub
@@ -69,12 +69,12 @@ Public MustInherit Class FormTest
 
     Protected Shared Sub SetOptions(ParamArray namesAndValues() As String)
         For i As Integer = 0 To namesAndValues.Length - 1 Step 2
-            Registry.SetValue("HKEY_LOCAL_MACHINE\" & OptionsKey, namesAndValues(i), namesAndValues(i + 1))
+            Registry.SetValue("HKEY_CURRENT_USER\" & OptionsKey, namesAndValues(i), namesAndValues(i + 1))
         Next
     End Sub
 
     Protected Shared Function GetOption(name As String) As Object
-        Return Registry.GetValue("HKEY_LOCAL_MACHINE\" & OptionsKey, name, Nothing)
+        Return Registry.GetValue("HKEY_CURRENT_USER\" & OptionsKey, name, Nothing)
     End Function
 
     ''' <summary>Calls one of a form's private event handlers, as the event it handles would.</summary>
@@ -88,9 +88,9 @@ Public MustInherit Class FormTest
                My.MyProject.Forms.Form2 = Nothing
                My.MyProject.Forms.Form1 = Nothing
            End Sub)
-        Registry.LocalMachine.DeleteSubKeyTree(If(hadProgramKey, OptionsKey, ProgramKey), False)
+        Registry.CurrentUser.DeleteSubKeyTree(If(hadProgramKey, OptionsKey, ProgramKey), False)
         If saved IsNot Nothing Then
-            Using key = Registry.LocalMachine.CreateSubKey(OptionsKey)
+            Using key = Registry.CurrentUser.CreateSubKey(OptionsKey)
                 For Each value In saved
                     key.SetValue(value.Key, value.Value)
                 Next

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Runs the built program as a child process on the same display, since its exit paths call End,
-''' with a registry of its own: Mono keeps HKEY_LOCAL_MACHINE in values.xml files under
-''' MONO_REGISTRY_PATH.
+''' with a registry of its own: Mono keeps HKEY_CURRENT_USER in values.xml files under
+''' $HOME/.mono/registry.
 ''' </summary>
 Public Class ProgramTests
     Implements IDisposable
@@ -11,7 +11,7 @@ Public Class ProgramTests
 
     Private ReadOnly Property ValuesFile As String
         Get
-            Return IO.Path.Combine(registryDir, "LocalMachine", "software", "memory monitor", "options", "values.xml")
+            Return IO.Path.Combine(registryDir, ".mono", "registry", "CurrentUser", "software", "memory monitor", "options", "values.xml")
         End Get
     End Property
 
@@ -19,7 +19,7 @@ Public Class ProgramTests
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ValuesFile))
         Call New XElement("values", options.Select(Function(o) New XElement("value", New XAttribute("name", o.Key), New XAttribute("type", "string"), o.Value))).Save(ValuesFile)
         Dim info As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """") With {.UseShellExecute = False}
-        info.EnvironmentVariables("MONO_REGISTRY_PATH") = registryDir
+        info.EnvironmentVariables("HOME") = registryDir
         program = Process.Start(info)
     End Sub
 
