@@ -33,11 +33,6 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The background workers set label text and progress bar values straight from their own
-        ' threads. This turns off the cross-thread check that would otherwise throw when a
-        ' debugger is attached.
-        Control.CheckForIllegalCrossThreadCalls = False
-
         'Load Memory Monitors Information Getters
         BackgroundWorker1.RunWorkerAsync()
         BackgroundWorker2.RunWorkerAsync()
@@ -139,6 +134,8 @@ Public Class Form1
             Dim PhysicalTotalLong As ULong = CDbl(My.Computer.Info.TotalPhysicalMemory.ToString) / 1024 / 1024
             Dim PhysicalFreeLong As ULong = CDbl(My.Computer.Info.AvailablePhysicalMemory.ToString) / 1024 / 1024
 
+            ' The controls are set on the form's thread.
+            Me.Invoke(New MethodInvoker(Sub()
             pgbPhysicalUsed.Minimum = 0
             ' Maximum is the total in MB, so the used figure set below always fits in range.
             pgbPhysicalUsed.Maximum = PhysicalTotalLong
@@ -154,6 +151,7 @@ Public Class Form1
             ' half to even, giving 62.
             Dim percent As Integer = ((PhysicalTotalLong - PhysicalFreeLong) / PhysicalTotalLong) * 100
             Me.lblPhysicalPercent.Text = percent & "%"
+            End Sub))
 
             Threading.Thread.Sleep(50)
         Loop
@@ -162,7 +160,8 @@ Public Class Form1
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         Do Until 1 = 2
 
-            ' A percentage counter gives 0 to 100.
+            ' A percentage counter gives 0 to 100. The controls are set on the form's thread.
+            Me.Invoke(New MethodInvoker(Sub()
             pgbCPU.Minimum = 0
             pgbCPU.Maximum = 100
 
@@ -171,6 +170,7 @@ Public Class Form1
             pgbCPU.Value = CDbl(cpu_PerformanceCounter.NextValue())
             ' The label shows the rounded bar value, not the raw counter reading.
             Me.lblCPU.Text = pgbCPU.Value & "%"
+            End Sub))
 
             ' Each reading is averaged over the gap since the last call, here 300 ms.
             Threading.Thread.Sleep(300)
@@ -292,10 +292,12 @@ Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
+        Me.Invoke(New MethodInvoker(Sub()
         NotifyIcon1.BalloonTipIcon = ToolTipIcon.Info
         NotifyIcon1.BalloonTipTitle = "System Information"
         NotifyIcon1.BalloonTipText = "Processor : " & lblCPU.Text & " Memory : " & lblPhysicalPercent.Text
-        Me.Invoke(New MethodInvoker(Sub() NotifyIcon1.ShowBalloonTip(10)))
+        NotifyIcon1.ShowBalloonTip(10)
+        End Sub))
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -340,11 +342,13 @@ Public Class Form1
 
     Private Sub bgwSize_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwSize.DoWork
 
+        Me.Invoke(New MethodInvoker(Sub()
         If WindowState = FormWindowState.Minimized Then
             Me.Visible = False
         ElseIf WindowState = FormWindowState.Normal Then
             Me.Visible = True
         End If
+        End Sub))
 
     End Sub
 

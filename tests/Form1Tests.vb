@@ -6,10 +6,21 @@ Public Class Form1Tests
         Assert.True(Eventually(Function() Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")))
     End Sub
 
+    ''' <summary>With the cross-thread check on, the workers must still fill the blanked readouts.</summary>
+    Private Shared Sub ShowFullViewCheckingCrossThreadCalls()
+        ShowFullView()
+        Ui(Sub()
+               Control.CheckForIllegalCrossThreadCalls = True
+               Full.lblCPU.Text = ""
+               Full.lblPhysicalPercent.Text = ""
+           End Sub)
+        Assert.True(Eventually(Function() Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")))
+    End Sub
+
     <Fact>
     Public Sub MemoryReadoutShowsTotalAvailableUsedAndPercent()
         Dim total As ULong = CDbl(My.MyProject.Computer.Info.TotalPhysicalMemory) / 1024 / 1024
-        ShowFullView()
+        ShowFullViewCheckingCrossThreadCalls()
         Assert.True(Eventually(Function()
                                    Dim free As ULong = Val(Full.lblPhysicalAvaliable.Text)
                                    Dim used As ULong = Val(Full.lblPhysicalUsed.Text)
@@ -21,7 +32,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CpuReadoutFollowsTheProcessorCounter()
-        ShowFullView()
+        ShowFullViewCheckingCrossThreadCalls()
         Dim busy As New Thread(Sub()
                                    Dim stopAt As Date = Date.Now.AddSeconds(5)
                                    Do While Date.Now < stopAt

@@ -83,7 +83,9 @@ Public MustInherit Class FormTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Off again for the next Load, during which Mono runs the workers' Invoke on their own threads.
         Ui(Sub()
+               Control.CheckForIllegalCrossThreadCalls = False
                My.MyProject.Forms.frmOptions = Nothing
                My.MyProject.Forms.Form2 = Nothing
                My.MyProject.Forms.Form1 = Nothing
