@@ -1,9 +1,13 @@
 Public Class Form1Tests
     Inherits FormTest
 
+    Private Shared Function ReadoutsShown() As Boolean
+        Return Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")
+    End Function
+
     Private Shared Sub ShowFullView()
         Ui(Sub() Full.Show())
-        Assert.True(Eventually(Function() Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")))
+        Assert.True(Eventually(AddressOf ReadoutsShown))
     End Sub
 
     ''' <summary>With the cross-thread check on, the workers must still fill the blanked readouts.</summary>
@@ -14,7 +18,7 @@ Public Class Form1Tests
                Full.lblCPU.Text = ""
                Full.lblPhysicalPercent.Text = ""
            End Sub)
-        Assert.True(Eventually(Function() Full.lblCPU.Text.EndsWith("%") AndAlso Full.lblPhysicalPercent.Text.EndsWith("%")))
+        Assert.True(Eventually(AddressOf ReadoutsShown))
     End Sub
 
     <Fact>
