@@ -43,7 +43,7 @@ Public Class Form1
 
         ' A missing value defaults to 0, which means not topmost. Any value other than 0 or 1
         ' leaves TopMost as it is.
-        If user_option_top = 0 Or user_option_top = 0 Then
+        If user_option_top = 0 Then
             Me.TopMost = False
             Form2.TopMost = False
             frmOptions.TopMost = False
