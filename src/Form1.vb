@@ -131,8 +131,8 @@ Public Class Form1
         ' This loop never ends. The worker runs until the process exits.
         Do Until 1 = 2
             ' Creating Memory Variables
-            Dim PhysicalTotalLong As ULong = CDbl(My.Computer.Info.TotalPhysicalMemory.ToString) / 1024 / 1024
-            Dim PhysicalFreeLong As ULong = CDbl(My.Computer.Info.AvailablePhysicalMemory.ToString) / 1024 / 1024
+            Dim PhysicalTotalLong As ULong = My.Computer.Info.TotalPhysicalMemory / 1024 / 1024
+            Dim PhysicalFreeLong As ULong = My.Computer.Info.AvailablePhysicalMemory / 1024 / 1024
 
             ' The controls are set on the form's thread.
             Me.Invoke(New MethodInvoker(Sub()
@@ -167,7 +167,7 @@ Public Class Form1
 
             ' The first NextValue returns 0 because the counter needs two samples. The Single is
             ' rounded when it is assigned to Value.
-            pgbCPU.Value = CDbl(cpu_PerformanceCounter.NextValue())
+            pgbCPU.Value = cpu_PerformanceCounter.NextValue()
             ' The label shows the rounded bar value, not the raw counter reading.
             Me.lblCPU.Text = pgbCPU.Value & "%"
             End Sub))
