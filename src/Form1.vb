@@ -329,8 +329,6 @@ Public Class Form1
         ' The form hides only when it is minimized, and only after start-up.
         If Me.WindowState = FormWindowState.Minimized Then
 
-            Dim user_option_start_type As Integer = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
-
             If start = 0 Then
             Else
                 Me.Visible = False
