@@ -27,27 +27,27 @@ Public Class frmOptions
     End Sub
 
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim TopMost As Integer
-        Dim [Type] As Integer
+        Dim user_option_top As Integer
+        Dim user_option_start_type As Integer
         ' Values are stored as the strings "0" and "1" and converted implicitly; a missing value
         ' yields the default "0", a missing key yields Nothing, which converts to 0, and a
         ' non-numeric value throws.
-        TopMost = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "0")
-        If TopMost = 0 Then
+        user_option_top = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "top", "0")
+        If user_option_top = 0 Then
             chkOnTop.CheckState = CheckState.Unchecked
-        ElseIf TopMost = 1 Then
+        ElseIf user_option_top = 1 Then
             chkOnTop.CheckState = CheckState.Checked
         End If
-        [Type] = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
+        user_option_start_type = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Memory Monitor\Options", "Start_Type", "0")
         ' Codes 0 to 3 must match those written in btnOK_Click; any other number leaves the
         ' designer's choice, rdoDefault, checked.
-        If [Type] = 0 Then
+        If user_option_start_type = 0 Then
             rdoDefault.Checked = True
-        ElseIf [Type] = 1 Then
+        ElseIf user_option_start_type = 1 Then
             rdoLast.Checked = True
-        ElseIf [Type] = 2 Then
+        ElseIf user_option_start_type = 2 Then
             rdoMini.Checked = True
-        ElseIf [Type] = 3 Then
+        ElseIf user_option_start_type = 3 Then
             rdoOff.Checked = True
         End If
     End Sub
