@@ -23,7 +23,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub MemoryReadoutShowsTotalAvailableUsedAndPercent()
-        Dim total As ULong = CDbl(My.MyProject.Computer.Info.TotalPhysicalMemory) / 1024 / 1024
+        Dim total As ULong = My.MyProject.Computer.Info.TotalPhysicalMemory / 1024 / 1024
         ShowFullViewCheckingCrossThreadCalls()
         Assert.True(Eventually(Function()
                                    Dim free As ULong = Val(Full.lblPhysicalAvaliable.Text)
